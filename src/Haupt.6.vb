@@ -299,8 +299,6 @@ Partial Public Class Haupt
         seriell_schreiben("Wzeit: 3:" & LB_Zeit3.Text.PadRight(5) & vbCr)
         Button_Zeit3.Enabled = False
     End Sub
-    Private Const Onlinehilfe_Quelle_gross As String = "www.servohilfe.example/Servosteuerung_Bedienungsanleitung.pdf"
-    Private Const Onlinehilfe_Quelle_mini As String = "www.servohilfe.example/servoplatine_mini_bedienungsanleitung.pdf"
 
     ''' <summary>
     ''' An empty stored source is first set to the web manual for the board variant and saved. The

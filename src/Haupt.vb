@@ -67,6 +67,7 @@ Partial Public Class Haupt
     ''' with "" treat Nothing as empty, but calling String instance methods on it throws.
     ''' </summary>
     Dim IFDATEN As String      'Variable nimmt alle vom Interface empfangenen Daten auf.
+    Dim a As String            'Empfangspuffer: sammelt die Zeichen vom Interface, bis eine Zeile vollständig ist.
     Dim comport As String      'Kennung des Schnittstellenports, an dem die Interface verbunden ist.
     Dim ArbeitsVerzeichnis As String
     ''' <summary>
