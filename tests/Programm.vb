@@ -1,0 +1,121 @@
+Imports System.Diagnostics
+Imports System.Reflection
+Imports System.Threading
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' The program, started as its Main starts it, on a thread of its own; Haupt is the main form
+''' that My.MyApplication creates (Haupt's default instance on that thread). Every control is read
+''' and used on that thread. Closing Haupt ends the program.
+''' </summary>
+Public NotInheritable Class Programm
+    Implements IDisposable
+
+    Public Const Port = "/dev/ttyUSB70"
+    Private anwendung As Servosteuerung.My.MyApplication
+    Private faden As Thread
+
+    Public ReadOnly Property Haupt As Servosteuerung.Haupt
+        Get
+            Return TryCast(anwendung?.ApplicationContext?.MainForm, Servosteuerung.Haupt)
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Starts the program with gespeichert as the stored port (Nothing: the setting as it stands).
+    ''' Returns when Haupt_Load has run to its end (its last tool tip is set) or a message is open.
+    ''' </summary>
+    Public Shared Function Starten(Optional gespeichert As String = Port) As Programm
+        Dim p As New Programm
+        p.faden = New Thread(Sub()
+                                 p.anwendung = Servosteuerung.My.MyProject.Application
+                                 If gespeichert IsNot Nothing Then Servosteuerung.My.Settings.comportnr = gespeichert
+                                 Servosteuerung.My.MyApplication.Main(New String() {})
+                             End Sub)
+        p.faden.SetApartmentState(ApartmentState.STA)
+        p.faden.IsBackground = True
+        p.faden.Start()
+        Dim ende = Date.Now.AddSeconds(20)
+        While p.Haupt Is Nothing OrElse Not p.Haupt.IsHandleCreated
+            If Date.Now > ende Then Throw New TimeoutException("Haupt erscheint nicht")
+            Thread.Sleep(20)
+        End While
+        p.Warten(Function() p.Geladen OrElse p.Meldungsfenster() IsNot Nothing)
+        Return p
+    End Function
+
+    Public Function Geladen() As Boolean
+        Return Ui(Function() Haupt.ToolTip1.GetToolTip(Haupt.TrackBar_Speed6) <> "")
+    End Function
+
+    Public Function Ui(Of T)(f As Func(Of T)) As T
+        Return DirectCast(Haupt.Invoke(f), T)
+    End Function
+
+    Public Sub Ui(a As Action)
+        Haupt.Invoke(a)
+    End Sub
+
+    ''' <summary>Starts an action on the program's thread without waiting for it (it may open a modal window).</summary>
+    Public Sub Anstossen(a As Action)
+        Haupt.BeginInvoke(a)
+    End Sub
+
+    Public Sub Warten(bedingung As Func(Of Boolean), Optional sekunden As Integer = 10)
+        Dim ende = Date.Now.AddSeconds(sekunden)
+        While Not Ui(bedingung)
+            If Date.Now > ende Then Throw New TimeoutException("Bedingung nicht erfüllt")
+            Thread.Sleep(30)
+        End While
+    End Sub
+
+    ''' <summary>Waits until an open window of type T has loaded and returns it.</summary>
+    Public Function Fenster(Of T As Form)() As T
+        Warten(Function() Application.OpenForms.OfType(Of T).Any(Function(f) f.Visible))
+        Return Ui(Function() Application.OpenForms.OfType(Of T).First(Function(f) f.Visible))
+    End Function
+
+    ''' <summary>Waits for a message box, answers it and returns its text.</summary>
+    Public Function Meldung(Optional antwort As DialogResult = DialogResult.OK) As String
+        Warten(Function() Meldungsfenster() IsNot Nothing)
+        Return Ui(Function()
+                      Dim fenster = Meldungsfenster()
+                      Dim text = CStr(fenster.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(fenster))
+                      fenster.DialogResult = antwort
+                      Return text
+                  End Function)
+    End Function
+
+    Public Function Meldungsfenster() As Form
+        Return Ui(Function() Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType().Name = "MessageBoxForm" AndAlso f.Visible))
+    End Function
+
+    ''' <summary>A real mouse click on the control, through the X server, as a user clicks.</summary>
+    Public Sub Klicken(c As Control, Optional taste As Integer = 1, Optional x As Integer = -1)
+        Dim punkt = Ui(Function() c.PointToScreen(New Point(If(x < 0, c.Width \ 2, x), c.Height \ 2)))
+        Process.Start("xdotool", "mousemove " & punkt.X & " " & punkt.Y & " click " & taste).WaitForExit()
+    End Sub
+
+    ''' <summary>Chooses the port in CBComPort and clicks Öffnen; returns when the board has been read.</summary>
+    Public Sub Verbinden(Optional port As String = Programm.Port)
+        Ui(Sub() Haupt.CBComPort.SelectedItem = port)
+        Anstossen(Sub() Haupt.BT_Port.PerformClick())
+        Warten(Function() Haupt.BT_Port.Enabled AndAlso Haupt.BT_Port.Text = "Schliessen" AndAlso Not Haupt.Timer1.Enabled)
+    End Sub
+
+    ''' <summary>Closes Haupt, which ends the program; a message still open fails the test.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Haupt Is Nothing OrElse Haupt.IsDisposed Then Exit Sub
+        Dim offen = Meldungsfenster()
+        Dim text = If(offen Is Nothing, Nothing, Meldung())
+        Ui(Sub()
+               For Each f In Application.OpenForms.Cast(Of Form).Where(Function(w) w IsNot Haupt).ToList()
+                   f.Close()
+               Next
+               Haupt.Close()
+           End Sub)
+        faden.Join(10000)
+        If text IsNot Nothing Then Throw New Exception("Unerwartete Meldung: " & text)
+    End Sub
+End Class
