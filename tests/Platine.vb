@@ -31,8 +31,13 @@ Public NotInheritable Class Platine
         Warten_auf(" an " & port)
     End Sub
 
-    ''' <summary>The commands the stand-in has received since the last call, in order.</summary>
+    ''' <summary>The commands the stand-in has received since the last call, in order, once it has printed nothing for a while.</summary>
     Public Function Befehle() As List(Of String)
+        Dim anzahl = -1
+        While anzahl <> ausgabe.Count
+            anzahl = ausgabe.Count
+            Thread.Sleep(250)
+        End While
         SyncLock ausgabe
             Dim liste = ausgabe.Where(Function(z) z.StartsWith("empfangen: ")).Select(Function(z) z.Substring(11)).ToList()
             ausgabe.Clear()

@@ -102,6 +102,8 @@ Public NotInheritable Class Programm
         Ui(Sub() Haupt.CBComPort.SelectedItem = port)
         Anstossen(Sub() Haupt.BT_Port.PerformClick())
         Warten(Function() Haupt.BT_Port.Enabled AndAlso Haupt.BT_Port.Text = "Schliessen" AndAlso Not Haupt.Timer1.Enabled)
+        ' Timer1's last tick goes on: checking the mode's radio button sends the mode and clears the input state.
+        Thread.Sleep(300)
     End Sub
 
     ''' <summary>Closes Haupt, which ends the program; a message still open fails the test.</summary>
