@@ -71,9 +71,10 @@ Public NotInheritable Class Programm
     End Sub
 
     ''' <summary>Waits until an open window of type T has loaded and returns it.</summary>
-    Public Function Fenster(Of T As Form)() As T
-        Warten(Function() Application.OpenForms.OfType(Of T).Any(Function(f) f.Visible))
-        Return Ui(Function() Application.OpenForms.OfType(Of T).First(Function(f) f.Visible))
+    Public Function Fenster(Of T As Form)(Optional passt As Func(Of T, Boolean) = Nothing) As T
+        Dim gesucht = Function(f As T) f.Visible AndAlso (passt Is Nothing OrElse passt(f))
+        Warten(Function() Application.OpenForms.OfType(Of T).Any(gesucht))
+        Return Ui(Function() Application.OpenForms.OfType(Of T).First(gesucht))
     End Function
 
     ''' <summary>Waits for a message box, answers it and returns its text.</summary>
