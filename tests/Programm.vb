@@ -1,3 +1,4 @@
+Imports System.Collections
 Imports System.Diagnostics
 Imports System.Reflection
 Imports System.Threading
@@ -70,6 +71,26 @@ Public NotInheritable Class Programm
         End While
     End Sub
 
+    ''' <summary>Waits until the value is as expected; fails with the last value after five seconds.</summary>
+    Public Sub Erwarte(Of T)(erwartet As T, wert As Func(Of T))
+        Dim ende = Date.Now.AddSeconds(5)
+        Do
+            Try
+                Assert.Equal(erwartet, Ui(wert))
+                Exit Sub
+            Catch ex As Xunit.Sdk.XunitException When Date.Now < ende
+                Thread.Sleep(50)
+            End Try
+        Loop
+    End Sub
+
+    ''' <summary>The names of the pictures shown: each placeholder picture has a size of its own.</summary>
+    Public Function Bilder(ParamArray felder As PictureBox()) As String()
+        Dim satz = Servosteuerung.My.Resources.Resources.ResourceManager.GetResourceSet(Globalization.CultureInfo.InvariantCulture, True, True)
+        Dim namen = satz.Cast(Of DictionaryEntry).Where(Function(e) TypeOf e.Value Is Bitmap).ToList()
+        Return felder.Select(Function(f) CStr(namen.FirstOrDefault(Function(e) f.Image IsNot Nothing AndAlso CType(e.Value, Bitmap).Size = f.Image.Size).Key)).ToArray()
+    End Function
+
     ''' <summary>Waits until an open window of type T has loaded and returns it.</summary>
     Public Function Fenster(Of T As Form)(Optional passt As Func(Of T, Boolean) = Nothing) As T
         Dim gesucht = Function(f As T) f.Visible AndAlso (passt Is Nothing OrElse passt(f))
@@ -116,9 +137,11 @@ Public NotInheritable Class Programm
                For Each f In Application.OpenForms.Cast(Of Form).Where(Function(w) w IsNot Haupt).ToList()
                    f.Close()
                Next
-               Haupt.Close()
            End Sub)
-        faden.Join(10000)
+        ' Haupt is closed from the program's own message loop, once no modal window's loop runs inside it.
+        Warten(Function() New StackTrace().GetFrames().Count(Function(f) f.GetMethod().Name = "RunLoop") = 1)
+        Ui(Sub() Haupt.Close())
+        If Not faden.Join(10000) Then Throw New TimeoutException("Das Programm endet nicht")
         If text IsNot Nothing Then Throw New Exception("Unerwartete Meldung: " & text)
     End Sub
 End Class
