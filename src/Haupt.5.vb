@@ -636,7 +636,7 @@ Partial Public Class Haupt
                 GBox_Zeit2.Enabled = False
                 GBox_Zeit3.Enabled = False
             Case 10
-                GBox_Blinkfrequenz.Enabled = True
+                GBox_Blinkfrequenz.Enabled = aktiv
                 GB_WZ1.Enabled = False
                 GB_WZ2.Enabled = False
                 GBox_Zeit1.Enabled = aktiv

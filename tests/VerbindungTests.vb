@@ -20,6 +20,7 @@ Public Class VerbindungTests
             Assert.True(p.Ui(Function() h.GroupBox_BA.Enabled AndAlso h.BT_Servo.Enabled AndAlso h.BT_Bild.Enabled AndAlso h.BT_Diagnose.Enabled))
             Assert.False(p.Ui(Function() h.GBox_Blinkfrequenz.Enabled OrElse h.GB_WZ1.Enabled OrElse h.GBox_Zeit1.Enabled))
             Assert.False(p.Ui(Function() h.PB_Uebertragung.Visible OrElse h.CBComPort.Enabled))
+            Assert.Equal(New Size(200, 100), p.Ui(Function() h.PB_Uebertragung.Image.Size))
             Assert.Contains("Betri:00:1", platine.Befehle())
         End Using
     End Sub
@@ -62,6 +63,7 @@ Public Class VerbindungTests
     Public Sub Schliessen_trennt_und_sperrt_die_Einstellungen()
         Using platine As New Platine(Programm.Port), p = Programm.Starten()
             p.Verbinden()
+            p.Ui(Sub() p.Haupt.BA10.PerformClick())
             p.Ui(Sub() p.Haupt.BT_Port.PerformClick())
             platine.Warten_auf("Port geschlossen")
             Dim h = p.Haupt
@@ -69,6 +71,7 @@ Public Class VerbindungTests
             Assert.Equal({"Version unbekannt", "", "Öffnen"}, p.Ui(Function() {h.Label1.Text, h.TB_kommunikation.Text, h.BT_Port.Text}))
             Assert.True(p.Ui(Function() h.CBComPort.Enabled))
             Assert.False(p.Ui(Function() h.BT_Servo.Enabled OrElse h.GroupBox_BA.Enabled OrElse h.BT_Bild.Enabled OrElse h.BT_Diagnose.Enabled))
+            Assert.False(p.Ui(Function() h.GBox_Blinkfrequenz.Enabled OrElse h.GBox_Zeit1.Enabled OrElse h.GBox_Zeit3.Enabled))
         End Using
     End Sub
 End Class
