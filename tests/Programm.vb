@@ -43,6 +43,11 @@ Public NotInheritable Class Programm
             Thread.Sleep(20)
         End While
         p.Warten(Function() p.Geladen OrElse p.Meldungsfenster() IsNot Nothing)
+        ' A port of this machine (not one of the tests' /dev/ttyUSB links) that does not open is reported: confirmed here.
+        While Not p.Geladen AndAlso p.Meldungstext() Like "/dev/tty[!U]* ist zumindest derzeit nicht verfügbar"
+            p.Meldung()
+            p.Warten(Function() p.Geladen OrElse p.Meldungsfenster() IsNot Nothing)
+        End While
         Return p
     End Function
 
@@ -101,11 +106,16 @@ Public NotInheritable Class Programm
     ''' <summary>Waits for a message box, answers it and returns its text.</summary>
     Public Function Meldung(Optional antwort As DialogResult = DialogResult.OK) As String
         Warten(Function() Meldungsfenster() IsNot Nothing)
+        Dim text = Meldungstext()
+        Ui(Sub() Meldungsfenster().DialogResult = antwort)
+        Return text
+    End Function
+
+    ''' <summary>The text of the open message box (Mono's message box keeps it in a field of its own).</summary>
+    Public Function Meldungstext() As String
         Return Ui(Function()
                       Dim fenster = Meldungsfenster()
-                      Dim text = CStr(fenster.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(fenster))
-                      fenster.DialogResult = antwort
-                      Return text
+                      Return If(fenster Is Nothing, Nothing, CStr(fenster.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(fenster)))
                   End Function)
     End Function
 
@@ -120,8 +130,8 @@ Public NotInheritable Class Programm
     End Sub
 
     ''' <summary>Chooses the port in CBComPort and clicks Öffnen; returns when the board has been read.</summary>
-    Public Sub Verbinden(Optional port As String = Programm.Port)
-        Ui(Sub() Haupt.CBComPort.SelectedItem = port)
+    Public Sub Verbinden()
+        Ui(Sub() Haupt.CBComPort.SelectedItem = Port)
         Anstossen(Sub() Haupt.BT_Port.PerformClick())
         Warten(Function() Haupt.BT_Port.Enabled AndAlso Haupt.BT_Port.Text = "Schliessen" AndAlso Not Haupt.Timer1.Enabled)
         ' Timer1's last tick goes on: checking the mode's radio button sends the mode and clears the input state.
