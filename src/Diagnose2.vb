@@ -673,7 +673,7 @@ Public Class Diagnose2
         Else
             Me.LB_Zustand2.Text = "Lichtschranken nicht betriebsbereit!"
             Me.PB_S5.BorderStyle = BorderStyle.None
-            Me.PB_S8.BorderStyle = BorderStyle.None
+            Me.PB_S7.BorderStyle = BorderStyle.None
         End If
     End Sub
     'Diagnose für BA 9

@@ -91,6 +91,9 @@ Public Class DiagnoseTests
             Dim d = Oeffnen(Of Diagnose2)(p, p.Haupt.BA5)
             Assert.Equal({"Zustand der 8 Lichtschranken", "Lichtschranken 1 bis 4 für BÜ 1"}, p.Ui(Function() {d.Text, d.Label1.Text}))
             p.Erwarte({"Lichtschranken nicht betriebsbereit!", "Lichtschranken nicht betriebsbereit!"}, Function() {d.LB_Zustand1.Text, d.LB_Zustand2.Text})
+            platine.Melden("Ls:3:255")
+            p.Erwarte({False, True, False, True, False, True, False, True},
+                      Function() Rahmen(d.PB_S1, d.PB_S2, d.PB_S3, d.PB_S4, d.PB_S5, d.PB_S6, d.PB_S7, d.PB_S8))
             platine.Melden("ls_okay:1:x:1")
             platine.Melden("Ls:1:129")
             p.Erwarte({"lichtschranke_unterbrochen", "lichtschranke_offen", "lichtschranke_unterbrochen"}, Function() p.Bilder(d.PB_S1, d.PB_S2, d.PB_S8))
