@@ -24,7 +24,7 @@ Partial Public Class Haupt
             BT_Servo.Enabled = False
             Betriebsbereit = False
             Parameter_Einstellen_enabled(False)
-        Else
+        ElseIf CBComPort.SelectedItem IsNot Nothing Then
             ' Port war zu
             ' also Oeffnen
             BT_Port.Enabled = False

@@ -3,8 +3,11 @@ Public Class VerbindungTests
     <Fact>
     Public Sub Verbinden_zeigt_Version_und_alle_gemeldeten_Parameter()
         Using platine As New Platine(Programm.Port), p = Programm.Starten()
-            p.Verbinden()
             Dim h = p.Haupt
+            p.Ui(Sub() h.CBComPort.SelectedIndex = -1)
+            p.Ui(Sub() h.BT_Port.PerformClick())
+            Assert.Equal({"Öffnen", "True"}, p.Ui(Function() {h.BT_Port.Text, CStr(h.BT_Port.Enabled AndAlso h.CBComPort.Enabled)}))
+            p.Verbinden()
             Assert.Equal("Servosteuerung (Stand-in) Version 1.0", p.Ui(Function() h.Label1.Text))
             Assert.Equal({20, 20, 20, 20, 20, 20}, p.Ui(Function() {h.TrackBar_Speed1.Value, h.TrackBar_Speed2.Value, h.TrackBar_Speed3.Value,
                                                                    h.TrackBar_Speed4.Value, h.TrackBar_Speed5.Value, h.TrackBar_Speed6.Value}))
