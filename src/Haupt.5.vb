@@ -22,6 +22,9 @@ Partial Public Class Haupt
             PB_Uebertragung.Visible = False
             Timer1.Enabled = False
             BT_Servo.Enabled = False
+            Servos_einstellen = False
+            BT_Servo.Text = "Servos einstellen"
+            Servos_aktiv()
             Betriebsbereit = False
             Parameter_Einstellen_enabled(False)
         ElseIf CBComPort.SelectedItem IsNot Nothing Then

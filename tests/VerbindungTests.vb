@@ -67,6 +67,7 @@ Public Class VerbindungTests
         Using platine As New Platine(Programm.Port), p = Programm.Starten()
             p.Verbinden()
             p.Ui(Sub() p.Haupt.BA10.PerformClick())
+            p.Ui(Sub() p.Haupt.BT_Servo.PerformClick())
             p.Ui(Sub() p.Haupt.BT_Port.PerformClick())
             platine.Warten_auf("Port geschlossen")
             Dim h = p.Haupt
@@ -75,6 +76,8 @@ Public Class VerbindungTests
             Assert.True(p.Ui(Function() h.CBComPort.Enabled))
             Assert.False(p.Ui(Function() h.BT_Servo.Enabled OrElse h.GroupBox_BA.Enabled OrElse h.BT_Bild.Enabled OrElse h.BT_Diagnose.Enabled))
             Assert.False(p.Ui(Function() h.GBox_Blinkfrequenz.Enabled OrElse h.GBox_Zeit1.Enabled OrElse h.GBox_Zeit3.Enabled))
+            Assert.False(p.Ui(Function() h.GroupBox1.Enabled OrElse h.GroupBox6.Enabled))
+            Assert.Equal("Servos einstellen", p.Ui(Function() h.BT_Servo.Text))
         End Using
     End Sub
 End Class
