@@ -6,7 +6,7 @@ Public Class VerbindungTests
             Dim h = p.Haupt
             p.Ui(Sub() h.CBComPort.SelectedIndex = -1)
             p.Ui(Sub() h.BT_Port.PerformClick())
-            Assert.Equal({"Öffnen", "True"}, p.Ui(Function() {h.BT_Port.Text, CStr(h.BT_Port.Enabled AndAlso h.CBComPort.Enabled)}))
+            Assert.Equal({"Öffnen", True}, p.Ui(Function() New Object() {h.BT_Port.Text, h.BT_Port.Enabled AndAlso h.CBComPort.Enabled}))
             p.Verbinden()
             Assert.Equal("Servosteuerung (Stand-in) Version 1.0", p.Ui(Function() h.Label1.Text))
             Assert.Equal({20, 20, 20, 20, 20, 20}, p.Ui(Function() {h.TrackBar_Speed1.Value, h.TrackBar_Speed2.Value, h.TrackBar_Speed3.Value,
