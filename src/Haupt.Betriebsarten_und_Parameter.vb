@@ -93,7 +93,7 @@ Partial Public Class Haupt
         End If
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles _
+    Private Sub Button_Blinkfrequenz_Click(sender As Object, e As EventArgs) Handles _
         Button_Blinkfrequenz.Click
 
         ' The label holds the trackbar value as text. After sending, the button stays disabled
@@ -343,23 +343,21 @@ Partial Public Class Haupt
                     My.Settings.Save()
                     Process.Start(My.Settings.Onlinehilfe)
                 Case MsgBoxResult.No
-                    Dim saveFileDialog1 As New OpenFileDialog
+                    Dim openFileDialog1 As New OpenFileDialog
 
-                    saveFileDialog1.Filter = "pdf files (*.pdf)|*.pdf|All files (*.*)|*.*"
-                    saveFileDialog1.FilterIndex = 1
-                    saveFileDialog1.RestoreDirectory = True
+                    openFileDialog1.Filter = "pdf files (*.pdf)|*.pdf|All files (*.*)|*.*"
+                    openFileDialog1.FilterIndex = 1
+                    openFileDialog1.RestoreDirectory = True
 
-                    If saveFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-                        Debug.Print(saveFileDialog1.FileName)
-                        Dim info As New FileInfo(saveFileDialog1.FileName)
-                        Dim end_ As String
-                        end_ = info.Extension
+                    If openFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+                        Debug.Print(openFileDialog1.FileName)
+                        Dim info As New FileInfo(openFileDialog1.FileName)
 
                         ' A file is accepted only if it exists and its extension is exactly
                         ' ".pdf". Otherwise the stored source stays unchanged and no message is
                         ' shown.
-                        If My.Computer.FileSystem.FileExists(saveFileDialog1.FileName) And end_ = ".pdf" Then
-                            My.Settings.Onlinehilfe = saveFileDialog1.FileName
+                        If My.Computer.FileSystem.FileExists(openFileDialog1.FileName) And info.Extension = ".pdf" Then
+                            My.Settings.Onlinehilfe = openFileDialog1.FileName
                             My.Settings.Save()
                             Process.Start(My.Settings.Onlinehilfe)
                         End If
@@ -377,7 +375,7 @@ Partial Public Class Haupt
 
     End Sub
 
-    Private Sub Button1_Click_1(sender As Object, e As EventArgs) Handles Button1.Click
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
 
     End Sub
 End Class

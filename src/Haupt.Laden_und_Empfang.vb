@@ -108,22 +108,22 @@ Partial Public Class Haupt
 
     ''' <summary>
     ''' Runs on the serial port's worker thread, not the UI thread. Text arrives in arbitrary
-    ''' pieces, so it collects in a; a partial line stays there until a later event brings its CR
-    ''' LF.
+    ''' pieces, so it collects in Empfangspuffer; a partial line stays there until a later event
+    ''' brings its CR LF.
     ''' </summary>
     Private Sub SerialPort1_DataReceived(ByVal sender As System.Object, ByVal e As System.IO.Ports.SerialDataReceivedEventArgs) Handles SerialPort1.DataReceived
-        a += SerialPort1.ReadExisting()
+        Empfangspuffer += SerialPort1.ReadExisting()
         ' A lone CR or LF left at the front of the buffer would become part of the next line. Asc
         ' on an empty string throws, hence the length check.
-        If a.Length > 0 Then If Asc(a) = 13 Or Asc(a) = 10 Then a = Mid(a, 2) 'entferne führende Carriage Return LineFeed
+        If Empfangspuffer.Length > 0 Then If Asc(Empfangspuffer) = 13 Or Asc(Empfangspuffer) = 10 Then Empfangspuffer = Mid(Empfangspuffer, 2) 'entferne führende Carriage Return LineFeed
         ' The second pass removes the other half of a CR LF pair, so up to two leading line-break
         ' characters are stripped.
-        If a.Length > 0 Then If Asc(a) = 13 Or Asc(a) = 10 Then a = Mid(a, 2)
-        While InStr(a, vbNewLine) > 0
-            ' Mid is 1-based. With a = "Speed:1:20" & vbNewLine & "We", IFDATEN becomes
-            ' "Speed:1:20" and a keeps "We" for the next event.
-            IFDATEN = Mid(a, 1, InStr(a, vbNewLine) - 1) 'Den ersten Satz rausfischen
-            a = Mid(a, InStr(a, vbNewLine) + 2)
+        If Empfangspuffer.Length > 0 Then If Asc(Empfangspuffer) = 13 Or Asc(Empfangspuffer) = 10 Then Empfangspuffer = Mid(Empfangspuffer, 2)
+        While InStr(Empfangspuffer, vbNewLine) > 0
+            ' Mid is 1-based. With Empfangspuffer = "Speed:1:20" & vbNewLine & "We", IFDATEN becomes
+            ' "Speed:1:20" and Empfangspuffer keeps "We" for the next event.
+            IFDATEN = Mid(Empfangspuffer, 1, InStr(Empfangspuffer, vbNewLine) - 1) 'Den ersten Satz rausfischen
+            Empfangspuffer = Mid(Empfangspuffer, InStr(Empfangspuffer, vbNewLine) + 2)
             ' Invoke waits until Anzeigen has finished on the UI thread, so IFDATEN is read before
             ' the loop overwrites it with the next line.
             Me.Invoke(DatenAnzeigen)
@@ -142,10 +142,10 @@ Partial Public Class Haupt
         TB_kommunikation.ScrollToCaret()
         If IFDATEN.StartsWith("Betriebsart:") Then
             Try
-                testarray = IFDATEN.Split(":")
+                Datenfelder = IFDATEN.Split(":")
                 ' Val yields 0 for text that is not numeric, so a garbled mode becomes 0 instead
                 ' of raising an error.
-                Betriebsart = Val(testarray(1))
+                Betriebsart = Val(Datenfelder(1))
                 Debug.Print("Betriebsart:" & Betriebsart)
             Catch ex As Exception
                 MsgBox("Parameter 'Modus' wurde nicht richtig übertragen", , "Datenübertragung")
@@ -165,30 +165,30 @@ Partial Public Class Haupt
         If IFDATEN.StartsWith("Ende") Then Antwort_Ende = True : init = False 'Kommunikation ist beendet
         If IFDATEN.StartsWith("Speed") Then
             Try
-                testarray = IFDATEN.Split(":")
+                Datenfelder = IFDATEN.Split(":")
                 ' Format is Speed:servo:value. The array entry is written before the servo number
                 ' is checked, so an unknown number still lands in Speed, or throws if it is out of
                 ' range.
-                Speed(Val(testarray(1))) = Val(testarray(2))
-                Select Case CInt(Val(testarray(1)))
+                Speed(Val(Datenfelder(1))) = Val(Datenfelder(2))
+                Select Case CInt(Val(Datenfelder(1)))
                     Case 1
-                        Label_Speed1.Text = testarray(2)
-                        TrackBar_Speed1.Value = Val(testarray(2))
+                        Label_Speed1.Text = Datenfelder(2)
+                        TrackBar_Speed1.Value = Val(Datenfelder(2))
                     Case 2
-                        Label_Speed2.Text = testarray(2)
-                        TrackBar_Speed2.Value = Val(testarray(2))
+                        Label_Speed2.Text = Datenfelder(2)
+                        TrackBar_Speed2.Value = Val(Datenfelder(2))
                     Case 3
-                        Label_Speed3.Text = testarray(2)
-                        TrackBar_Speed3.Value = Val(testarray(2))
+                        Label_Speed3.Text = Datenfelder(2)
+                        TrackBar_Speed3.Value = Val(Datenfelder(2))
                     Case 4
-                        Label_Speed4.Text = testarray(2)
-                        TrackBar_Speed4.Value = Val(testarray(2))
+                        Label_Speed4.Text = Datenfelder(2)
+                        TrackBar_Speed4.Value = Val(Datenfelder(2))
                     Case 5
-                        Label_Speed5.Text = testarray(2)
-                        TrackBar_Speed5.Value = Val(testarray(2))
+                        Label_Speed5.Text = Datenfelder(2)
+                        TrackBar_Speed5.Value = Val(Datenfelder(2))
                     Case 6
-                        Label_Speed6.Text = testarray(2)
-                        TrackBar_Speed6.Value = Val(testarray(2))
+                        Label_Speed6.Text = Datenfelder(2)
+                        TrackBar_Speed6.Value = Val(Datenfelder(2))
                     Case Else : MsgBox("das ist aber ein komisches Servo!?")
                 End Select
             Catch ex As Exception
@@ -197,8 +197,8 @@ Partial Public Class Haupt
         End If
         If IFDATEN.StartsWith("Wartezeit1") Then
             Try
-                testarray = IFDATEN.Split(":")
-                LB_Wartezeit1.Text = Val(testarray(1))
+                Datenfelder = IFDATEN.Split(":")
+                LB_Wartezeit1.Text = Val(Datenfelder(1))
                 TB_WZ1.Value = LB_Wartezeit1.Text
             Catch ex As Exception
                 MsgBox("Parameter 'Wartezeit1' wurde nicht richtig übertragen", , "Datenübertragung")
@@ -206,8 +206,8 @@ Partial Public Class Haupt
         End If
         If IFDATEN.StartsWith("Wartezeit2") Then
             Try
-                testarray = IFDATEN.Split(":")
-                LB_Wartezeit2.Text = Val(testarray(1))
+                Datenfelder = IFDATEN.Split(":")
+                LB_Wartezeit2.Text = Val(Datenfelder(1))
                 TB_WZ2.Value = LB_Wartezeit2.Text
             Catch ex As Exception
                 MsgBox("Parameter 'Wartezeit2' wurde nicht richtig übertragen", , "Datenübertragung")
@@ -215,18 +215,18 @@ Partial Public Class Haupt
         End If
         If IFDATEN.StartsWith("Blinkfrequenz") Then
             Try
-                testarray = IFDATEN.Split(":")
-                TrackBar_Blinkfrequenz.Value = Val(testarray(1))
+                Datenfelder = IFDATEN.Split(":")
+                TrackBar_Blinkfrequenz.Value = Val(Datenfelder(1))
                 ' CInt rounds, so the label shows a whole number even if the value has a fraction.
-                Label_Blinkfrequenz.Text = CInt(Val(testarray(1)))
+                Label_Blinkfrequenz.Text = CInt(Val(Datenfelder(1)))
             Catch ex As Exception
                 MsgBox("Parameter 'Blinkfrequenz' wurde nicht richtig übertragen", , "Datenübertragung")
             End Try
         End If
         If IFDATEN.StartsWith("Wz_faktor1:") Then
             Try
-                testarray = IFDATEN.Split(":")
-                LB_Zeit1.Text = Val(testarray(1))
+                Datenfelder = IFDATEN.Split(":")
+                LB_Zeit1.Text = Val(Datenfelder(1))
                 TrackBar_Zeit1.Value = LB_Zeit1.Text
             Catch ex As Exception
                 MsgBox("Parameter 'Wz_faktor1' wurde nicht richtig übertragen", , "Datenübertragung")
@@ -234,8 +234,8 @@ Partial Public Class Haupt
         End If
         If IFDATEN.StartsWith("Wz_faktor2:") Then
             Try
-                testarray = IFDATEN.Split(":")
-                LB_Zeit2.Text = Val(testarray(1))
+                Datenfelder = IFDATEN.Split(":")
+                LB_Zeit2.Text = Val(Datenfelder(1))
                 TrackBar_Zeit2.Value = LB_Zeit2.Text
             Catch ex As Exception
                 MsgBox("Parameter 'Wz_faktor2' wurde nicht richtig übertragen", , "Datenübertragung")
@@ -243,8 +243,8 @@ Partial Public Class Haupt
         End If
         If IFDATEN.StartsWith("Wz_faktor3:") Then
             Try
-                testarray = IFDATEN.Split(":")
-                LB_Zeit3.Text = Val(testarray(1))
+                Datenfelder = IFDATEN.Split(":")
+                LB_Zeit3.Text = Val(Datenfelder(1))
                 TrackBar_Zeit3.Value = LB_Zeit3.Text
             Catch ex As Exception
                 MsgBox("Parameter 'Wz_faktor3' wurde nicht richtig übertragen", , "Datenübertragung")
@@ -252,20 +252,20 @@ Partial Public Class Haupt
         End If
         If IFDATEN.StartsWith("Wert:") Then
             Try
-                testarray = IFDATEN.Split(":")
-                Servostellungen(Val(testarray(1))) = Val(testarray(2))
-                Debug.Print(Servostellungen(Val(testarray(1))))
+                Datenfelder = IFDATEN.Split(":")
+                Servostellungen(Val(Datenfelder(1))) = Val(Datenfelder(2))
+                Debug.Print(Servostellungen(Val(Datenfelder(1))))
             Catch ex As Exception
                 MsgBox("Parameter 'Servostellungen' wurde nicht richtig übertragen", , "Datenübertragung")
             End Try
         End If
         If IFDATEN.StartsWith("Servo:") Then
             Try
-                testarray = IFDATEN.Split(":")
+                Datenfelder = IFDATEN.Split(":")
                 ' Format is Servo:n:x:value. Field 2 is skipped and field 3 is the position.
-                Servostellung(Val(testarray(1))) = Val(testarray(3))
+                Servostellung(Val(Datenfelder(1))) = Val(Datenfelder(3))
                 Debug.Print(IFDATEN)
-                Servostellungen_Verarbeiten(Val(testarray(1)))
+                Servostellungen_Verarbeiten(Val(Datenfelder(1)))
             Catch ex As Exception
                 MsgBox("Parameter 'Servostellung' wurde nicht richtig übertragen", , "Datenübertragung")
             End Try
@@ -273,30 +273,30 @@ Partial Public Class Haupt
         If IFDATEN.StartsWith("Betriebsbereit") Then Betriebsbereit = True
         If IFDATEN.StartsWith("Schalter") Then
             Try
-                testarray = IFDATEN.Split(":")
+                Datenfelder = IFDATEN.Split(":")
                 ' "0" maps to 2. Every other value, including an empty one, maps to 1.
-                If testarray(2) = "0" Then Schalter(Val(testarray(1))) = 2 Else Schalter(Val(testarray(1))) = 1
+                If Datenfelder(2) = "0" Then Schalter(Val(Datenfelder(1))) = 2 Else Schalter(Val(Datenfelder(1))) = 1
             Catch ex As Exception
                 MsgBox("Parameter 'Schalter' wurde nicht richtig übertragen", , "Datenübertragung")
             End Try
         End If
         If IFDATEN.StartsWith("Taster") Then
             Try
-                testarray = IFDATEN.Split(":")
+                Datenfelder = IFDATEN.Split(":")
                 ' Each two-character state maps to 1 to 4. Any other code leaves the stored entry
                 ' unchanged.
-                If testarray(2) = "00" Then Taster(Val(testarray(1))) = 1
-                If testarray(2) = "10" Then Taster(Val(testarray(1))) = 3 ' Für Minimodus entsprechend nur die ersten 8 Taster
-                If testarray(2) = "01" Then Taster(Val(testarray(1))) = 2
-                If testarray(2) = "11" Then Taster(Val(testarray(1))) = 4
+                If Datenfelder(2) = "00" Then Taster(Val(Datenfelder(1))) = 1
+                If Datenfelder(2) = "10" Then Taster(Val(Datenfelder(1))) = 3 ' Für Minimodus entsprechend nur die ersten 8 Taster
+                If Datenfelder(2) = "01" Then Taster(Val(Datenfelder(1))) = 2
+                If Datenfelder(2) = "11" Then Taster(Val(Datenfelder(1))) = 4
             Catch ex As Exception
                 MsgBox("Parameter 'Taster' wurde nicht richtig übertragen", , "Datenübertragung")
             End Try
         End If
         If IFDATEN.StartsWith("Dauer") Then
             Try
-                testarray = IFDATEN.Split(":")
-                Dauer = Val(testarray(1))
+                Datenfelder = IFDATEN.Split(":")
+                Dauer = Val(Datenfelder(1))
                 ' Serves as the controller's acknowledgement that it received the sent data.
                 Meldung_okay = True 'Die Daten wurden vom µC ordnungsgemäß entgegengenommen
             Catch ex As Exception
@@ -305,24 +305,24 @@ Partial Public Class Haupt
         End If
         If IFDATEN.StartsWith("Zustand") Then
             Try
-                testarray = IFDATEN.Split(":")
-                Zustand(Val(testarray(1))) = Val(testarray(2))
+                Datenfelder = IFDATEN.Split(":")
+                Zustand(Val(Datenfelder(1))) = Val(Datenfelder(2))
             Catch ex As Exception
                 MsgBox("Parameter 'Zustand' wurde nicht richtig übertragen", , "Datenübertragung")
             End Try
         End If
         If IFDATEN.StartsWith("Wzeit") Then
             Try
-                testarray = IFDATEN.Split(":")
-                SchliessZeit(Val(testarray(1))) = Val(testarray(2))
+                Datenfelder = IFDATEN.Split(":")
+                SchliessZeit(Val(Datenfelder(1))) = Val(Datenfelder(2))
             Catch ex As Exception
                 MsgBox("Parameter 'Schließzeit' wurde nicht richtig übertragen", , "Datenübertragung")
             End Try
         End If
         If IFDATEN.StartsWith("Ls") Then
             Try
-                testarray = IFDATEN.Split(":")
-                Ls(Val(testarray(1))) = Val(testarray(2))
+                Datenfelder = IFDATEN.Split(":")
+                Ls(Val(Datenfelder(1))) = Val(Datenfelder(2))
                 Meldung_okay = True 'Die Daten wurden vom µC ordnungsgemäß entgegengenommen
             Catch ex As Exception
                 MsgBox("Parameter 'Lichtschranke' wurde nicht richtig übertragen", , "Datenübertragung")
@@ -330,11 +330,11 @@ Partial Public Class Haupt
         End If
         If IFDATEN.StartsWith("ls_okay") Then
             Try
-                testarray = IFDATEN.Split(":")
+                Datenfelder = IFDATEN.Split(":")
                 ' Fields 1 and 3 are used and field 2 is skipped. CType accepts "True" or "False"
                 ' or a number, where 0 means False. Any other text throws.
-                Lichtschranken_okay(1) = CType(testarray(1), Boolean)
-                Lichtschranken_okay(2) = CType(testarray(3), Boolean)
+                Lichtschranken_okay(1) = CType(Datenfelder(1), Boolean)
+                Lichtschranken_okay(2) = CType(Datenfelder(3), Boolean)
             Catch ex As Exception
                 MsgBox("Parameter 'Lichtschranke_okay' wurde nicht richtig übertragen", , "Datenübertragung")
             End Try

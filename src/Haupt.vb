@@ -67,14 +67,14 @@ Partial Public Class Haupt
     ''' with "" treat Nothing as empty, but calling String instance methods on it throws.
     ''' </summary>
     Dim IFDATEN As String      'Variable nimmt alle vom Interface empfangenen Daten auf.
-    Dim a As String            'Empfangspuffer: sammelt die Zeichen vom Interface, bis eine Zeile vollständig ist.
+    Dim Empfangspuffer As String 'Sammelt die Zeichen vom Interface, bis eine Zeile vollständig ist.
     Dim comport As String      'Kennung des Schnittstellenports, an dem die Interface verbunden ist.
     Dim ArbeitsVerzeichnis As String
     ''' <summary>
-    ''' Array enthält die Fehlertexte.
+    ''' Array enthält die Felder der zuletzt empfangenen Zeile.
     ''' </summary>
     ''' <remarks></remarks>
-    Dim testarray() As String
+    Dim Datenfelder() As String
     Dim Antwort As Boolean
     Dim Firmware As String 'Bezeichnung der Firmware des Servocontrollers
     'Erstellung der Property, um Datenübertragung im Fenster Testbetrieb zu beobachten.
