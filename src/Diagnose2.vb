@@ -22,7 +22,7 @@ Public Class Diagnose2
         Me.Icon = My.Resources.favicon
         ' Modes outside 3 to 10 keep the designer texts and images. Timer1 still ticks, but no
         ' case in its Select matches.
-        Select Case CInt(Haupt.Betriebsart)
+        Select Case Haupt.Betriebsart
             Case 3              '8 Dauerkontakte
                 Me.Text = "Zustand der 8 Dauerkontakte"
                 Me.LB_S1.Text = "Kontakt 1"
@@ -253,7 +253,7 @@ Public Class Diagnose2
             ' they differ from what was last drawn.
             Haupt.Ls(4) = Haupt.Ls(1)
             Haupt.Ls(6) = Haupt.Ls(3)
-            Select Case CInt(Haupt.Betriebsart)
+            Select Case Haupt.Betriebsart
                 Case 3              '8 Dauerkontakte
                     Betriebsart_3()
                 Case 4              '8 Taster universal
@@ -326,50 +326,50 @@ Public Class Diagnose2
             ' Bit n of Dauer is switch n+1, and a set bit means open. A nonzero And result counts
             ' as True. For example, Dauer 5 (binary 101) shows switches 1 and 3 open and the rest
             ' closed.
-            If CInt(Haupt.Dauer) And 1 Then
+            If Haupt.Dauer And 1 Then
                 Me.PB_S1.Image = My.Resources.schalter_offen
             Else
                 Me.PB_S1.Image = My.Resources.schalter_geschlossen
             End If
-            If CInt(Haupt.Dauer) And 2 Then
+            If Haupt.Dauer And 2 Then
                 Me.PB_S2.Image = My.Resources.schalter_offen
             Else
                 Me.PB_S2.Image = My.Resources.schalter_geschlossen
             End If
-            If CInt(Haupt.Dauer) And 4 Then
+            If Haupt.Dauer And 4 Then
                 Me.PB_S3.Image = My.Resources.schalter_offen
             Else
                 Me.PB_S3.Image = My.Resources.schalter_geschlossen
             End If
-            If CInt(Haupt.Dauer) And 8 Then
+            If Haupt.Dauer And 8 Then
                 Me.PB_S4.Image = My.Resources.schalter_offen
             Else
                 Me.PB_S4.Image = My.Resources.schalter_geschlossen
             End If
-            If CInt(Haupt.Dauer) And 16 Then
+            If Haupt.Dauer And 16 Then
                 Me.PB_S5.Image = My.Resources.schalter_offen
             Else
                 Me.PB_S5.Image = My.Resources.schalter_geschlossen
             End If
-            If CInt(Haupt.Dauer) And 32 Then
+            If Haupt.Dauer And 32 Then
                 Me.PB_S6.Image = My.Resources.schalter_offen
             Else
                 Me.PB_S6.Image = My.Resources.schalter_geschlossen
             End If
-            If CInt(Haupt.Dauer) And 64 Then
+            If Haupt.Dauer And 64 Then
                 Me.PB_S7.Image = My.Resources.schalter_offen
             Else
                 Me.PB_S7.Image = My.Resources.schalter_geschlossen
             End If
-            If CInt(Haupt.Dauer) And 128 Then
+            If Haupt.Dauer And 128 Then
                 Me.PB_S8.Image = My.Resources.schalter_offen
             Else
                 Me.PB_S8.Image = My.Resources.schalter_geschlossen
             End If
             ' BÜ 1 counts as open only when all of bits 1, 2, 4 and 8 are set, that is, when the
             ' low four bits of Dauer equal 15. One cleared bit reports the barriers as closed.
-            If (CInt(Haupt.Dauer) And 1) <> 0 And (CInt(Haupt.Dauer) And 2) <> 0 And _
-               (CInt(Haupt.Dauer) And 4) <> 0 And (CInt(Haupt.Dauer) And 8) <> 0 Then
+            If (Haupt.Dauer And 1) <> 0 And (Haupt.Dauer And 2) <> 0 And _
+               (Haupt.Dauer And 4) <> 0 And (Haupt.Dauer And 8) <> 0 Then
                 Me.LB_Zustand1.Text = "Alle Schalter offen, d. h. Schranken offen"
             Else
                 ' vbCrLf splits the text over two lines, and AutoSize lets the label grow to fit.
@@ -377,8 +377,8 @@ Public Class Diagnose2
             End If
             ' Same rule for BÜ 2 on bits 16 to 128: the upper four bits of the low byte must all
             ' be set.
-            If (CInt(Haupt.Dauer) And 16) <> 0 And (CInt(Haupt.Dauer) And 32) <> 0 And _
-               (CInt(Haupt.Dauer) And 64) <> 0 And (CInt(Haupt.Dauer) And 128) <> 0 Then
+            If (Haupt.Dauer And 16) <> 0 And (Haupt.Dauer And 32) <> 0 And _
+               (Haupt.Dauer And 64) <> 0 And (Haupt.Dauer And 128) <> 0 Then
                 Me.LB_Zustand2.Text = "Alle Schalter offen, d. h. Schranken offen"
             Else
                 Me.LB_Zustand2.Text = "Mindestens ein Schalter geschlossen," & vbCrLf & " d. h. Schranken geschlossen"
@@ -948,7 +948,7 @@ Public Class Diagnose2
         End If
         ' Bit 8 of Dauer (contact 4) is cleared, so the countdown for BÜ 1 is cut to 0. The next
         ' Timer2 tick then hides the bar and shows "Schranken offen".
-        If (CInt(Haupt.Dauer) And 8) = 0 Then
+        If (Haupt.Dauer And 8) = 0 Then
             Me.ProgressBar1.Value = 0
         End If
         If Haupt.SchliessZeit(2) > 0 Then
@@ -962,7 +962,7 @@ Public Class Diagnose2
             Me.ProgressBar2.Visible = False
         End If
         ' Same rule for BÜ 2 with bit 128 (contact 8).
-        If (CInt(Haupt.Dauer) And 128) = 0 Then
+        If (Haupt.Dauer And 128) = 0 Then
             Me.ProgressBar2.Value = 0
         End If
 
