@@ -61,7 +61,7 @@ Partial Public Class Haupt
     Friend WithEvents LB_Zeit3 As System.Windows.Forms.Label
     Friend WithEvents Button1 As System.Windows.Forms.Button
 
-#Region "II Globale Variablen"
+#Region "Globale Variablen"
     ''' <summary>
     ''' IFDATEN starts as Nothing rather than an empty string. VB concatenation, Len and comparison
     ''' with "" treat Nothing as empty, but calling String instance methods on it throws.
